@@ -1,0 +1,11 @@
+''' <summary>
+''' Phone gallery page; its controls are declared in the designer partial.
+''' </summary>
+Public Class GalleryPhones
+    Inherits System.Web.UI.Page
+
+    Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+
+    End Sub
+
+End Class
