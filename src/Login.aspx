@@ -1,0 +1,10 @@
+<%@ Page Language="vb" %>
+<!DOCTYPE html>
+<html>
+<head runat="server"><title>Sign in</title></head>
+<body>
+<form id="form1" runat="server">
+<asp:Login ID="Login1" runat="server" />
+</form>
+</body>
+</html>
