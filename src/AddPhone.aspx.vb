@@ -28,7 +28,7 @@ Public Class AddPhone
         cmdPhones.Parameters.AddWithValue("@f2", tb_ModelName.Text)
         cmdPhones.Parameters.AddWithValue("@f3", tb_Year.Text)
         cmdPhones.Parameters.AddWithValue("@f4", tb_Price.Text)
-        cmdPhones.Parameters.AddWithValue("@f5", "Pictures/" + fup_pic.FileName)
+        cmdPhones.Parameters.AddWithValue("@f5", "pictures/" + fup_pic.FileName)
         cmdPhones.Parameters.AddWithValue("@f6", tb_URL.Text)
         cmdPhones.Parameters.AddWithValue("@f7", tb_PostCode.Text)
         cmdPhones.Parameters.AddWithValue("@f8", tb_Description.Text)
@@ -37,7 +37,7 @@ Public Class AddPhone
         cmdPhones.ExecuteNonQuery()
         connPhones.Close()
 
-        Response.Redirect("PhoneList.aspx")
+        Response.Redirect("GalleryPhones.aspx")
     End Sub
 
 End Class
