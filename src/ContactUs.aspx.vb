@@ -9,7 +9,7 @@ Partial Public Class ContactUs
         Dim oMail As New MailMessage()
 
         oMail.To.Add("site.owner@mail.example")
-        ' From matches the login account below; the visitor's address appears only in the body.
+        ' From matches the login account set in Web.config's mailSettings; the visitor's address appears only in the body.
         oMail.[From] = New MailAddress("site.owner@mail.example")
 
         oMail.Subject = tb_Subject.Text
@@ -20,10 +20,6 @@ Partial Public Class ContactUs
         oMail.IsBodyHtml = True
 
         Dim smtp As New SmtpClient()
-        smtp.Host = "smtp.live.com"
-        smtp.Port = 587
-        smtp.EnableSsl = True
-        smtp.Credentials = New System.Net.NetworkCredential("site.owner@mail.example", "YOUR_SMTP_PASSWORD")
         smtp.Send(oMail)
     End Sub
 End Class
