@@ -11,7 +11,7 @@ Public Class VideosAdd
     Protected Sub btnAddVideo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAddVideo.Click
         ' Code and title are required; the description may be left empty.
         If txtvideid.Text = "" Or txtvideotitle.Text = "" Then
-            MsgBox("Sorry, you have not added the correct video code or / and a title for the video")
+            ClientScript.RegisterStartupScript(Me.GetType(), "message", "alert('Sorry, you have not added the correct video code or / and a title for the video');", True)
 
         Else
             Dim search As String
