@@ -126,7 +126,7 @@ Public Class VideosPlayComments
     Protected Sub btnAddComment_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAddComment.Click
         ' Only an empty body is refused; nothing else about the comment is checked.
         If txtAddVideoComment.Text = "" Then
-            MsgBox("Please Enter a Comment")
+            ClientScript.RegisterStartupScript(Me.GetType(), "message", "alert('Please Enter a Comment');", True)
 
         Else
 
