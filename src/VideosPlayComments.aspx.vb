@@ -106,11 +106,9 @@ Public Class VideosPlayComments
         Dim LikeReader As OleDbDataReader
         LikeReader = LikeCommand.ExecuteReader()
 
-        ' The likes total follows the same pattern as the view total, taking CountOfID from the
-        ' first row of VideoLikesQuery.
-        LikeReader.Read()
-
-        If Not IsDBNull(LikeReader("CountOfID")) Then
+        ' The likes total takes CountOfID from the first row of VideoLikesQuery; a video with no
+        ' likes has no row there, and the label keeps the text it has in the markup.
+        If LikeReader.Read() AndAlso Not IsDBNull(LikeReader("CountOfID")) Then
             lblTotalCounts.Text = LikeReader("CountOfID")
 
         End If

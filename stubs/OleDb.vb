@@ -62,12 +62,15 @@ Namespace System.Data.OleDb
     Public Class OleDbDataReader
         Private ReadOnly Sqlite As SqliteDataReader
 
+        Private OnRow As Boolean
+
         Friend Sub New(reader As SqliteDataReader)
             Sqlite = reader
         End Sub
 
         Public Function Read() As Boolean
-            Return Sqlite.Read()
+            OnRow = Sqlite.Read()
+            Return OnRow
         End Function
 
         Public ReadOnly Property HasRows As Boolean
@@ -78,6 +81,8 @@ Namespace System.Data.OleDb
 
         Default Public ReadOnly Property Item(name As String) As Object
             Get
+                ' As in OLE DB, a column has no value before the first row or after the last.
+                If Not OnRow Then Throw New InvalidOperationException("No data exists for the row/column.")
                 Return Sqlite(name)
             End Get
         End Property

@@ -19,6 +19,7 @@ Public Class VideosPlayCommentsTests
         Dim first = Alice.Open(Link)
         Assert.Contains("<h1>" & Title & "</h1>", first)
         Assert.Contains("/embed/dQw4w9WgXcQ", first)
+        Assert.Equal(0, Total(first, "lblTotalCounts"))
         Assert.Equal(Total(first, "lblTotalViews") + 1, Total(Alice.Open(Link), "lblTotalViews"))
     End Sub
 

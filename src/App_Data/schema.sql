@@ -8,7 +8,6 @@ CREATE TABLE Video_Views_Stats (ID INTEGER PRIMARY KEY AUTOINCREMENT, VideoID IN
 CREATE TABLE Video_Likes (ID INTEGER PRIMARY KEY AUTOINCREMENT, VideoID INTEGER, UserID TEXT);
 CREATE TABLE Video_Comments (ID INTEGER PRIMARY KEY AUTOINCREMENT, CommentBody TEXT, DateUploaded TEXT,
   TimeUploaded TEXT, UserID TEXT, VideoID INTEGER);
--- How many views, and how many likes, each video has; a video with no likes still gives its row.
+-- How many views, and how many likes, each video has.
 CREATE VIEW VideoView AS SELECT VideoID, COUNT(ID) AS CountOfID FROM Video_Views_Stats GROUP BY VideoID;
-CREATE VIEW VideoLikesQuery AS SELECT Videos.ID AS VideoID, COUNT(Video_Likes.ID) AS CountOfID
-  FROM Videos LEFT JOIN Video_Likes ON Video_Likes.VideoID = Videos.ID GROUP BY Videos.ID;
+CREATE VIEW VideoLikesQuery AS SELECT VideoID, COUNT(ID) AS CountOfID FROM Video_Likes GROUP BY VideoID;
