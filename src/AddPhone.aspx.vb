@@ -5,12 +5,15 @@ Public Class AddPhone
     Inherits System.Web.UI.Page
 
     Protected Sub btn_save_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_save.Click
-        'Save the file to the pictures folder
+        'Save the file to the pictures folder, only with a picture's extension so that the server
+        'will not run it, and under a new name so that it replaces no other phone's picture
         Dim sSavePath As String = ""
+        Dim sExtension As String = IO.Path.GetExtension(fup_pic.FileName).ToLower()
+        Dim sFileName As String = Guid.NewGuid().ToString("N") + sExtension
 
-        If (fup_pic.HasFile) Then
+        If (fup_pic.HasFile) And Array.IndexOf({".jpg", ".jpeg", ".png", ".gif", ".bmp", ".webp"}, sExtension) >= 0 Then
             sSavePath = Request.MapPath("pictures")
-            sSavePath += "/" + fup_pic.FileName
+            sSavePath += "/" + sFileName
             fup_pic.SaveAs(sSavePath)
         Else
             Exit Sub
@@ -28,7 +31,7 @@ Public Class AddPhone
         cmdPhones.Parameters.AddWithValue("@f2", tb_ModelName.Text)
         cmdPhones.Parameters.AddWithValue("@f3", tb_Year.Text)
         cmdPhones.Parameters.AddWithValue("@f4", tb_Price.Text)
-        cmdPhones.Parameters.AddWithValue("@f5", "pictures/" + fup_pic.FileName)
+        cmdPhones.Parameters.AddWithValue("@f5", "pictures/" + sFileName)
         cmdPhones.Parameters.AddWithValue("@f6", tb_URL.Text)
         cmdPhones.Parameters.AddWithValue("@f7", tb_PostCode.Text)
         cmdPhones.Parameters.AddWithValue("@f8", tb_Description.Text)

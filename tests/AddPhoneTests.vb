@@ -18,6 +18,10 @@ Public Class AddPhoneTests
         Assert.Equal(picture, browser.GetBytes(source))
 
         browser.Open("AddPhone.aspx")
+        browser.PostBack("tb_Brand", "Nokia", "tb_ModelName", "Other " & model, "fup_pic", New Byte() {137, 80, 78, 71, 9}, "btn_save", "Save")
+        Assert.Equal(picture, browser.GetBytes(source))
+
+        browser.Open("AddPhone.aspx")
         Dim unsaved = "Model " & Guid.NewGuid().ToString("N")
         browser.PostBack("tb_Brand", "Nokia", "tb_ModelName", unsaved, "btn_save", "Save")
         Assert.DoesNotContain(unsaved, browser.Open("GalleryPhones.aspx"))

@@ -25,7 +25,7 @@ Public Class Browser
         Next
         For i = 0 To fields.Length - 1 Step 2
             If TypeOf fields(i + 1) Is Byte() Then
-                form.Add(New ByteArrayContent(fields(i + 1)), fields(i), "upload" & Guid.NewGuid().ToString("N") & ".png")
+                form.Add(New ByteArrayContent(fields(i + 1)), fields(i), "phone.png")
             Else
                 form.Add(New StringContent(fields(i + 1)), fields(i))
             End If
