@@ -18,25 +18,26 @@ Public Class VideosAdd
             search = "INSERT INTO Videos (VideoLink,VideoTitle,VideoDescription,DateUploaded,TimeUploaded,UsernameID) VALUES (@f1,@f2,@f3,@f4,@f5,@f6)"
 
 
-            Dim myconnect1 As New OleDbConnection(System.Configuration.ConfigurationManager.ConnectionStrings("PhonesConn").ConnectionString)
+            Using myconnect1 As New OleDbConnection(System.Configuration.ConfigurationManager.ConnectionStrings("PhonesConn").ConnectionString)
 
-            myconnect1.Open()
-            Dim commando As New OleDbCommand(search, myconnect1)
-            ' OLE DB binds parameters by position, not by name, so these calls must stay in the
-            ' same order as the column list.
-            commando.Parameters.AddWithValue("@f1", txtvideid.Text)
-            commando.Parameters.AddWithValue("@f2", txtvideotitle.Text)
-            commando.Parameters.AddWithValue("@f3", txtvideodescription.Text)
-            ' Date and time are stored as text: dd/MM/yyyy puts the day first, and "t" is the
-            ' current culture's short time.
-            commando.Parameters.AddWithValue("@f4", Now.Date.ToString("dd/MM/yyyy"))
-            commando.Parameters.AddWithValue("@f5", DateTime.Now.ToString("t"))
-            commando.Parameters.AddWithValue("@f6", Membership.GetUser(User.Identity.Name).ProviderUserKey)
+                myconnect1.Open()
+                Dim commando As New OleDbCommand(search, myconnect1)
+                ' OLE DB binds parameters by position, not by name, so these calls must stay in the
+                ' same order as the column list.
+                commando.Parameters.AddWithValue("@f1", txtvideid.Text)
+                commando.Parameters.AddWithValue("@f2", txtvideotitle.Text)
+                commando.Parameters.AddWithValue("@f3", txtvideodescription.Text)
+                ' Date and time are stored as text: dd/MM/yyyy puts the day first, and "t" is the
+                ' current culture's short time.
+                commando.Parameters.AddWithValue("@f4", Now.Date.ToString("dd/MM/yyyy"))
+                commando.Parameters.AddWithValue("@f5", DateTime.Now.ToString("t"))
+                commando.Parameters.AddWithValue("@f6", Membership.GetUser(User.Identity.Name).ProviderUserKey)
 
-            commando.ExecuteNonQuery()
-            myconnect1.Close()
-            commando.Dispose()
-            myconnect1.Dispose()
+                commando.ExecuteNonQuery()
+                myconnect1.Close()
+                commando.Dispose()
+                myconnect1.Dispose()
+            End Using
 
             ' Reloading shows the new video in the list, and a browser refresh does not repeat the
             ' insert.

@@ -5,6 +5,8 @@ Imports Mono.Data.Sqlite
 Namespace System.Data.OleDb
 
     Public Class OleDbConnection
+        Implements IDisposable
+
         Friend ReadOnly Sqlite As SqliteConnection
 
         Public Sub New(connectionString As String)
@@ -19,7 +21,7 @@ Namespace System.Data.OleDb
             Sqlite.Close()
         End Sub
 
-        Public Sub Dispose()
+        Public Sub Dispose() Implements IDisposable.Dispose
             Sqlite.Dispose()
         End Sub
     End Class
