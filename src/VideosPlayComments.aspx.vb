@@ -96,13 +96,13 @@ Public Class VideosPlayComments
 
         'Total likes where videoID = videoID
 
-        Dim LivesQueryLikes As String
-        LivesQueryLikes = "SELECT * FROM VideoLikesQuery WHERE VideoID=@f20"
+        Dim LikesQuery As String
+        LikesQuery = "SELECT * FROM VideoLikesQuery WHERE VideoID=@f20"
 
 
         Using myconn20 As New OleDbConnection(System.Configuration.ConfigurationManager.ConnectionStrings("PhonesConn").ConnectionString)
             myconn20.Open()
-            Dim LikeCommand As New OleDbCommand(LivesQueryLikes, myconn20)
+            Dim LikeCommand As New OleDbCommand(LikesQuery, myconn20)
             LikeCommand.Parameters.AddWithValue("@f20", Request.Params("id"))
 
 
