@@ -5,7 +5,7 @@ Partial Public Class ContactUs
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
     End Sub
-    Protected Sub Button1_Click(sender As Object, e As EventArgs) Handles btn_Send.Click
+    Protected Sub btn_Send_Click(sender As Object, e As EventArgs) Handles btn_Send.Click
         Dim oMail As New MailMessage()
 
         oMail.To.Add("site.owner@mail.example")

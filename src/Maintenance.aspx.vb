@@ -4,7 +4,7 @@ Imports System.Web.Security
 Public Class Maintenance
     Inherits System.Web.UI.Page
 
-    Protected Sub Button1_Click(sender As Object, e As EventArgs) Handles btn_Submit.Click
+    Protected Sub btn_Submit_Click(sender As Object, e As EventArgs) Handles btn_Submit.Click
         Using DBconnection As New OleDbConnection(ConfigurationManager.ConnectionStrings("PhonesConn").ConnectionString)
             Dim DBCommandString As String = "INSERT INTO Maintenance (Title,DateCreated,UserFkID) VALUES (@f1,@f2,@f3)"
             Dim DBCommand As New OleDbCommand(DBCommandString, DBconnection)
