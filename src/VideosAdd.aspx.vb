@@ -14,28 +14,28 @@ Public Class VideosAdd
             ClientScript.RegisterStartupScript(Me.GetType(), "message", "alert('Sorry, you have not added the correct video code or / and a title for the video');", True)
 
         Else
-            Dim search As String
-            search = "INSERT INTO Videos (VideoLink,VideoTitle,VideoDescription,DateUploaded,TimeUploaded,UsernameID) VALUES (@f1,@f2,@f3,@f4,@f5,@f6)"
+            Dim query As String
+            query = "INSERT INTO Videos (VideoLink,VideoTitle,VideoDescription,DateUploaded,TimeUploaded,UsernameID) VALUES (@f1,@f2,@f3,@f4,@f5,@f6)"
 
 
             Using myconnect1 As New OleDbConnection(System.Configuration.ConfigurationManager.ConnectionStrings("PhonesConn").ConnectionString)
 
                 myconnect1.Open()
-                Dim commando As New OleDbCommand(search, myconnect1)
+                Dim command As New OleDbCommand(query, myconnect1)
                 ' OLE DB binds parameters by position, not by name, so these calls must stay in the
                 ' same order as the column list.
-                commando.Parameters.AddWithValue("@f1", txtvideid.Text)
-                commando.Parameters.AddWithValue("@f2", txtvideotitle.Text)
-                commando.Parameters.AddWithValue("@f3", txtvideodescription.Text)
+                command.Parameters.AddWithValue("@f1", txtvideid.Text)
+                command.Parameters.AddWithValue("@f2", txtvideotitle.Text)
+                command.Parameters.AddWithValue("@f3", txtvideodescription.Text)
                 ' Date and time are stored as text: dd/MM/yyyy puts the day first, and "t" is the
                 ' current culture's short time.
-                commando.Parameters.AddWithValue("@f4", Now.Date.ToString("dd/MM/yyyy"))
-                commando.Parameters.AddWithValue("@f5", DateTime.Now.ToString("t"))
-                commando.Parameters.AddWithValue("@f6", Membership.GetUser(User.Identity.Name).ProviderUserKey)
+                command.Parameters.AddWithValue("@f4", Now.Date.ToString("dd/MM/yyyy"))
+                command.Parameters.AddWithValue("@f5", DateTime.Now.ToString("t"))
+                command.Parameters.AddWithValue("@f6", Membership.GetUser(User.Identity.Name).ProviderUserKey)
 
-                commando.ExecuteNonQuery()
+                command.ExecuteNonQuery()
                 myconnect1.Close()
-                commando.Dispose()
+                command.Dispose()
                 myconnect1.Dispose()
             End Using
 
